@@ -15,7 +15,8 @@ Public Class ShieldingJobTests
 
     Public Sub New()
         GetType(AppMain).GetMethod("SetDataSources", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
-        Sql("DELETE FROM M01.Shielding; INSERT INTO M01.Shielding (ShdLabel, ShdDescription) VALUES ('B', 'Second'), ('C', 'Third'), ('A', 'First')")
+        Sql("DELETE FROM M01.Shielding; INSERT INTO M01.Shielding (ShdLabel, ShdDescription) VALUES (@p0, @p1), (@p2, @p3), (@p4, @p5)",
+            "B", "Second", "C", "Third", "A", "First")
         Form = New Form1()
         Form.Show()
     End Sub
@@ -24,10 +25,15 @@ Public Class ShieldingJobTests
         Form.Dispose()
     End Sub
 
-    Friend Shared Function Sql(ByVal CommandText As String) As Object
+    ''' <summary>Runs the SQL straight on the database, with the values as parameters @p0, @p1 and so on.</summary>
+    Friend Shared Function Sql(ByVal CommandText As String, ByVal ParamArray Values As Object()) As Object
         Using Connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("WindowsApplication1").ConnectionString)
             Connection.Open()
-            Return New NpgsqlCommand(CommandText, Connection).ExecuteScalar()
+            Dim Command As New NpgsqlCommand(CommandText, Connection)
+            For Index As Integer = 0 To Values.Length - 1
+                Command.Parameters.AddWithValue("p" & Index, Values(Index))
+            Next
+            Return Command.ExecuteScalar()
         End Using
     End Function
 
@@ -61,7 +67,7 @@ Public Class ShieldingJobTests
         Box("Textbox2").Text = "D"
         Box("Textbox1").Text = "Fourth"
         Click("Save")
-        Assert.Equal(CType(Form.PrimaryBusinessObject, Shielding).ShdID, Sql("SELECT ShdID FROM M01.Shielding WHERE ShdLabel = 'D' AND ShdDescription = 'Fourth'"))
+        Assert.Equal(CType(Form.PrimaryBusinessObject, Shielding).ShdID, Sql("SELECT ShdID FROM M01.Shielding WHERE ShdLabel = @p0 AND ShdDescription = @p1", "D", "Fourth"))
     End Sub
 
     <Fact>
@@ -69,7 +75,7 @@ Public Class ShieldingJobTests
         Click("Edit")
         Box("Textbox1").Text = "Changed"
         Click("Save")
-        Assert.Equal("Changed", Sql("SELECT ShdDescription FROM M01.Shielding WHERE ShdLabel = 'A'"))
+        Assert.Equal("Changed", Sql("SELECT ShdDescription FROM M01.Shielding WHERE ShdLabel = @p0", "A"))
     End Sub
 
     <Fact>
@@ -81,7 +87,7 @@ Public Class ShieldingJobTests
         Click("New")
         Click("Undo")
         Assert.Equal(3, Form.PrimaryBusinessObject.Count)
-        Assert.Equal("First", Sql("SELECT ShdDescription FROM M01.Shielding WHERE ShdLabel = 'A'"))
+        Assert.Equal("First", Sql("SELECT ShdDescription FROM M01.Shielding WHERE ShdLabel = @p0", "A"))
         Assert.Equal(3L, Sql("SELECT count(*) FROM M01.Shielding"))
     End Sub
 
@@ -89,7 +95,7 @@ Public Class ShieldingJobTests
     Public Sub DeleteRemovesTheRecordFromTheDatabaseAndTheForm()
         Click("Delete")
         Assert.Equal("B", Box("Textbox2").Text)
-        Assert.Equal(0L, Sql("SELECT count(*) FROM M01.Shielding WHERE ShdLabel = 'A'"))
+        Assert.Equal(0L, Sql("SELECT count(*) FROM M01.Shielding WHERE ShdLabel = @p0", "A"))
     End Sub
 
 End Class

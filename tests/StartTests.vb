@@ -23,25 +23,26 @@ Public Class StartTests
     End Sub
 
     Private Shared Sub AssertProgramOpensForm1()
-        Assert.False(WindowOpen("Form1"))
+        Dim Before As Integer = Form1Windows()
         Dim Program As Process = Process.Start(New ProcessStartInfo("mono", "WindowsApplication1.exe") With {
             .UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
         Try
             Dim Deadline As Date = Now.AddSeconds(30)
-            Do Until WindowOpen("Form1") OrElse Now > Deadline
+            Do Until Form1Windows() > Before OrElse Now > Deadline
                 Threading.Thread.Sleep(500)
             Loop
-            Assert.True(WindowOpen("Form1"))
+            Assert.True(Form1Windows() > Before)
         Finally
             Process.GetProcessById(Program.Id).Kill()
             Program.WaitForExit()
         End Try
     End Sub
 
-    Private Shared Function WindowOpen(ByVal Title As String) As Boolean
+    ''' <summary>How many windows named Form1 the display shows, those of the tests' own forms among them.</summary>
+    Private Shared Function Form1Windows() As Integer
         Dim Windows As Process = Process.Start(New ProcessStartInfo("xwininfo", "-root -tree") With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
-        Return Windows.StandardOutput.ReadToEnd().Contains("""" & Title & """:")
+        Return Text.RegularExpressions.Regex.Matches(Windows.StandardOutput.ReadToEnd(), """Form1"":").Count
     End Function
 
 End Class
