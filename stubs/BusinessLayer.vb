@@ -198,10 +198,8 @@ Namespace MicroFour.StrataFrame.Business
         Public Function Save() As Boolean
             Dim Current As Integer = _Index
             _BrokenRules.Clear()
-            For Each Row As DataRow In _Table.Rows
-                If Row.RowState = DataRowState.Unchanged Then Continue For
-                _Index = _Table.Rows.IndexOf(Row)
-                RaiseEvent CheckRulesOnCurrentRow(New CheckRulesEventArgs())
+            For _Index = 0 To Count - 1
+                If CurrentRow.RowState <> DataRowState.Unchanged Then RaiseEvent CheckRulesOnCurrentRow(New CheckRulesEventArgs())
             Next
             _Index = Current
             If _BrokenRules.Count > 0 Then Return False

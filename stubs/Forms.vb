@@ -74,6 +74,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Get
             Set(ByVal Value As BusinessLayer)
                 _BusinessObject = Value
+                MaxLength = Value.FieldLengths(BindingField)
                 AddHandler Value.Navigated, AddressOf RefreshFromBusinessObject
                 AddHandler Value.EditingStateChanged, AddressOf RefreshFromBusinessObject
                 Value.AddEventHandler(BindingField & "Changed", New EventHandler(AddressOf RefreshFromBusinessObject))
@@ -83,7 +84,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Private Sub RefreshFromBusinessObject(ByVal sender As Object, ByVal e As EventArgs)
             Dim HasRow As Boolean = _BusinessObject.CurrentRowIndex >= 0
-            MaxLength = _BusinessObject.FieldLengths(BindingField)
             Me.ReadOnly = Not (BindingEditable AndAlso HasRow AndAlso _BusinessObject.EditingState <> BusinessEditingState.Idle)
             Dim Value As String = If(HasRow, CStr(_BusinessObject.FieldValue(BindingField)), "")
             If Text <> Value Then
