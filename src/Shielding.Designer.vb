@@ -232,7 +232,7 @@ Inherits BusinessLayer
             Dim ValueChanged As Boolean = False
             Dim row As DataRow = CurrentRow
             OnShdIDChanging( Me, e )
-            Value = CTYpe( e.FieldValue, Integer )
+            Value = CType( e.FieldValue, Integer )
         	If Not row( ShieldingFieldNames.ShdID.ToString() ).Equals( Value ) Then ValueChanged = True
             row( ShieldingFieldNames.ShdID.ToString() ) = Value
             If ( ValueChanged ) Then OnShdIDChanged( Me, New EventArgs() )
@@ -260,7 +260,7 @@ Inherits BusinessLayer
             Dim ValueChanged As Boolean = False
             Dim row As DataRow = CurrentRow
             OnShdLabelChanging( Me, e )
-            Value = CTYpe( e.FieldValue, String )
+            Value = CType( e.FieldValue, String )
         	If Not row( ShieldingFieldNames.ShdLabel.ToString() ).Equals( Value ) Then ValueChanged = True
             row( ShieldingFieldNames.ShdLabel.ToString() ) = Value
             If ( ValueChanged ) Then OnShdLabelChanged( Me, New EventArgs() )
@@ -289,7 +289,7 @@ Inherits BusinessLayer
             Dim ValueChanged As Boolean = False
             Dim row As DataRow = CurrentRow
             OnShdDescriptionChanging( Me, e )
-            Value = CTYpe( e.FieldValue, String )
+            Value = CType( e.FieldValue, String )
         	If Not row( ShieldingFieldNames.ShdDescription.ToString() ).Equals( Value ) Then ValueChanged = True
             row( ShieldingFieldNames.ShdDescription.ToString() ) = Value
             If ( ValueChanged ) Then OnShdDescriptionChanged( Me, New EventArgs() )
@@ -540,8 +540,7 @@ Inherits BusinessLayer
         ByVal PermissionKey as string, ByVal Perm As MicroFour.StrataFrame.Security.PermissionInfo _
         ) As MicroFour.StrataFrame.Business.CheckFieldSecurityEventArgsBase
 
-        Dim Args as New CheckFieldSecurityEventArgs( Of ShieldingFieldNames )( Field, CustomField, PermissionKey, Perm )
-        Return Args
+        Return New CheckFieldSecurityEventArgs( Of ShieldingFieldNames )( Field, CustomField, PermissionKey, Perm )
 
     End Function
 	
@@ -703,9 +702,9 @@ Inherits BusinessLayer
 		_FieldLengths.Add( "ShdLabel", 50 )
 		_FieldLengths.Add( "ShdDescription", 500 )
 		_FieldNativeDbTypes = New System.Collections.Generic.Dictionary(Of String, Integer)(3)
-		_FieldNativeDbTypes.Add( "ShdID", 8 )
-		_FieldNativeDbTypes.Add( "ShdLabel", 12 )
-		_FieldNativeDbTypes.Add( "ShdDescription", 12 )
+		_FieldNativeDbTypes.Add( "ShdID", System.Data.SqlDbType.Int )
+		_FieldNativeDbTypes.Add( "ShdLabel", System.Data.SqlDbType.NVarChar )
+		_FieldNativeDbTypes.Add( "ShdDescription", System.Data.SqlDbType.NVarChar )
 		_FieldPermissionKeys = New System.Collections.Generic.Dictionary(Of String, String)(3)
     End Sub
 
