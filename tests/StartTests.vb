@@ -5,20 +5,20 @@ Imports Xunit
 ''' <summary>The built program, started as its users start it.</summary>
 Public Class StartTests
 
-    ''' <summary>Job 1: it opens Form1.</summary>
+    ''' <summary>It opens Form1.</summary>
     <Fact>
     Public Sub ProgramOpensItsMainWindow()
         AssertProgramOpensForm1()
     End Sub
 
-    ''' <summary>Job 8: Form1's filling fails, as the table is missing, and the program goes on.</summary>
+    ''' <summary>Form1's filling fails, as the table is missing, and the program goes on.</summary>
     <Fact>
     Public Sub ProgramGoesOnAfterAnUnhandledException()
-        ShieldingJobTests.Sql("ALTER TABLE M01.Shielding RENAME TO ShieldingAway")
+        ShieldingMaintenanceTests.Sql("ALTER TABLE M01.Shielding RENAME TO ShieldingAway")
         Try
             AssertProgramOpensForm1()
         Finally
-            ShieldingJobTests.Sql("ALTER TABLE M01.ShieldingAway RENAME TO Shielding")
+            ShieldingMaintenanceTests.Sql("ALTER TABLE M01.ShieldingAway RENAME TO Shielding")
         End Try
     End Sub
 

@@ -5,10 +5,10 @@ Imports Npgsql
 Imports Xunit
 
 ''' <summary>
-''' Jobs 2 to 7, against M01.Shielding holding A, B and C, with the connections set by the program's
-''' own SetDataSources and Form1 opened as the program opens it.
+''' The connection, browsing, New, Edit, Undo, Save and Delete, against M01.Shielding holding A, B and C,
+''' with the connections set by the program's own SetDataSources and Form1 opened as the program opens it.
 ''' </summary>
-Public Class ShieldingJobTests
+Public Class ShieldingMaintenanceTests
     Implements IDisposable
 
     Private ReadOnly Form As Form1
